@@ -105,16 +105,14 @@ Public Class RowTests
 
     <Fact>
     Public Sub ExitClosesTheProgram()
-        Dim form As Main = Nothing
-        ' Application.Exit leaves a quit message for the thread that calls it, so this one has
-        ' its own thread and the next test's dialogs still wait for their answer.
-        Dim own As New Threading.Thread(Sub()
-                                            form = StartMain()
-                                            form.ExitToolStripMenuItem.PerformClick()
-                                        End Sub)
+        Dim form As New Main
+        ' As in the program, the window runs in Application.Run, on a thread of its own here, so
+        ' that the end of that run is all that Application.Exit ends.
+        AddHandler form.Shown, Sub() form.ExitToolStripMenuItem.PerformClick()
+        Dim own As New Threading.Thread(Sub() Application.Run(form))
         own.Start()
-        own.Join()
 
+        Assert.True(own.Join(10000))
         Assert.True(form.IsDisposed)
         Assert.StartsWith("Program closed ", File.ReadAllLines("log.txt").Last())
     End Sub
