@@ -26,9 +26,10 @@ Public MustInherit Class FormTest
         Return form
     End Function
 
-    Protected Shared Sub Tick(timer As Timer)
-        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(timer, {EventArgs.Empty})
-    End Sub
+    ''' <summary>Raises the timer's Tick; returns the texts of the message boxes that it showed.</summary>
+    Protected Shared Function Tick(timer As Timer) As List(Of String)
+        Return Answering(Sub() GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(timer, {EventArgs.Empty}))
+    End Function
 
     Protected Shared Function Colour(icon As Icon) As Color
         Return icon.ToBitmap().GetPixel(16, 16)

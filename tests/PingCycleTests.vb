@@ -47,7 +47,7 @@ Public Class PingCycleTests
             mail.WriteConfig()
             Dim form = StartWithRow("down.invalid")
 
-            Tick(form.PingTimer)
+            Assert.Empty(Tick(form.PingTimer))
 
             Assert.Equal("DOWN", form.Status1.Text)
             Assert.Equal(1, Issues())
