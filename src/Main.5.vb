@@ -336,9 +336,10 @@ Partial Public Class Main
                 Duplicates += 1
                 If Duplicates > 1 Then
                     MsgBox("Another instance of ICM is already running!")
-                    ' Close is requested from inside Load, and the loop still counts the remaining
-                    ' processes before the form actually closes.
+                    ' Close is requested from inside Load. The loop stops here: a process that
+                    ' ended while the message showed can no longer be asked its name.
                     Me.Close()
+                    Exit For
                 End If
             End If
         Next

@@ -36,12 +36,12 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
-    ''' Runs action while a timer watches for windows that it opens. A message box is closed and
-    ''' its text returned; any other window is handed to answer, or closed when there is none, once
+    ''' Runs action while a timer watches for windows that it opens. A message box is closed, after
+    ''' whileShown, and its text returned; any other window is handed to answer, or closed when there is none, once
     ''' no message box stands before it. Both go through BeginInvoke, so that a window opened by an
     ''' answer is seen too.
     ''' </summary>
-    Protected Shared Function Answering(action As Action, Optional answer As Action(Of Form) = Nothing) As List(Of String)
+    Protected Shared Function Answering(action As Action, Optional answer As Action(Of Form) = Nothing, Optional whileShown As Action = Nothing) As List(Of String)
         Dim messages As New List(Of String)
         Dim seen As List(Of Form) = Application.OpenForms.Cast(Of Form)().ToList()
         Dim text = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -54,6 +54,7 @@ Public MustInherit Class FormTest
                         seen.Add(window)
                         If boxes.Any() Then
                             messages.Add(CStr(text.GetValue(window)))
+                            If whileShown IsNot Nothing Then whileShown()
                             window.BeginInvoke(New Action(AddressOf window.Close))
                         Else
                             window.BeginInvoke(New Action(Sub() If answer Is Nothing Then window.Close() Else answer(window)))

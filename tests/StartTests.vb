@@ -33,11 +33,21 @@ Public Class StartTests
                 If Process.GetProcessesByName("Internet Connection Monitor").Length = 2 Then Exit For
                 Threading.Thread.Sleep(100)
             Next
+            ' A process listed after the copies that ends while the message shows, as a short one may.
+            Dim passing = Process.Start("/bin/sleep", "60")
             Dim form As Main = Nothing
+            Dim errors As New List(Of Exception)
+            Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception)
+            AddHandler Application.ThreadException, onError
 
-            Dim messages = Answering(Sub() form = StartMain())
+            Dim messages = Answering(Sub() form = StartMain(), whileShown:=Sub()
+                                                                               passing.Kill()
+                                                                               passing.WaitForExit()
+                                                                           End Sub)
 
+            RemoveHandler Application.ThreadException, onError
             Assert.Equal({"Another instance of ICM is already running!"}, messages)
+            Assert.Empty(errors)
             Assert.True(form.IsDisposed)
         Finally
             For Each copy In copies
