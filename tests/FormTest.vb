@@ -37,9 +37,9 @@ Public MustInherit Class FormTest
 
     ''' <summary>
     ''' Runs action while a timer watches for windows that it opens. A message box is closed, after
-    ''' whileShown, and its text returned; any other window is handed to answer, or closed when there is none, once
-    ''' no message box stands before it. Both go through BeginInvoke, so that a window opened by an
-    ''' answer is seen too.
+    ''' whileShown, and its text returned; any other window is handed to answer, or closed when
+    ''' there is none, once no message box stands before it. Both go through BeginInvoke, so that a
+    ''' window opened by an answer is seen too.
     ''' </summary>
     Protected Shared Function Answering(action As Action, Optional answer As Action(Of Form) = Nothing, Optional whileShown As Action = Nothing) As List(Of String)
         Dim messages As New List(Of String)
