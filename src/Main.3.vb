@@ -5,6 +5,7 @@ Partial Public Class Main
         Dim DummyForm As New SMTP
         ' Modal: the main form waits until the settings dialog closes.
         DummyForm.ShowDialog()
+        DummyForm.Dispose()
 
     End Sub
 
@@ -91,7 +92,8 @@ Partial Public Class Main
 
     Private Sub IconTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IconTimer.Tick
         ' Each tick loads the icon by file name from the current folder, and it throws if the file
-        ' is missing.
+        ' is missing. The icon that it replaces is disposed.
+        Dim OldIcon As Icon = TrayIcon.Icon
         If IconIsOn = True Then
             TrayIcon.Icon = New Icon("Icon2.ico")
             IconIsOn = False
@@ -99,6 +101,7 @@ Partial Public Class Main
             TrayIcon.Icon = New Icon("Icon.ico")
             IconIsOn = True
         End If
+        OldIcon.Dispose()
 
     End Sub
 End Class

@@ -17,6 +17,10 @@ Partial Public Class Main
         Dim SSL As Boolean
         Dim SMTPUsername As String
         Dim SMTPPassword As String
+        ' A message box below lets the timer tick again before it is answered. That tick is
+        ' skipped, so that pings and alerts never run inside one another.
+        If Pinging Then Exit Sub
+        Pinging = True
         ' The progress bar starts from zero on every tick.
         ProgressBar1.Value = 0
         ' Slot 1. Slots 2 to 12 repeat this block exactly, each with its own cantest, PacketLoss,
@@ -58,43 +62,46 @@ Partial Public Class Main
                         ' SMTP.cfg is read fresh for each alert. It holds five lines in this
                         ' order: server, port, SSL flag, user name, password. The file is never
                         ' cached, so edits take effect on the next alert.
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        ' The line is converted implicitly from String to Boolean, so the third
-                        ' line must read True or False.
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            ' The line is converted implicitly from String to Boolean, so the third
+                            ' line must read True or False.
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     ' If the configuration read failed, the message box has already been shown and
-                    ' the variables keep whatever they held before; the mail is still attempted.
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    ' The port line is converted implicitly from String to Integer. For example,
-                    ' "587" becomes 587.
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    ' The SMTP user name doubles as the sender address, so it must be a full
-                    ' e-mail address.
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
-                    ' On an invalid recipient address the message box appears and execution
-                    ' continues on to the send.
+                    ' the variables keep whatever they held before; the mail is still attempted. A
+                    ' mail that these settings cannot build, like one that cannot be sent, ends in
+                    ' the message box below.
                     Try
-                        msg.To.Add(Email1.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 1")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName1.Text
-                    ' A failed send only shows a message box. Nothing is retried on later ticks
-                    ' while this outage lasts.
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        ' The port line is converted implicitly from String to Integer. For example,
+                        ' "587" becomes 587.
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        ' The SMTP user name doubles as the sender address, so it must be a full
+                        ' e-mail address.
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        ' On an invalid recipient address the message box appears and execution
+                        ' continues on to the send.
+                        Try
+                            msg.To.Add(Email1.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 1")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName1.Text
+                        ' A failed build or send only shows a message box. Nothing is retried on
+                        ' later ticks while this outage lasts.
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -127,31 +134,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify2 = True And PacketLoss2 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email2.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 2")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName2.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email2.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 2")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName2.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -182,31 +190,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify3 = True And PacketLoss3 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email3.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 3")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName3.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email3.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 3")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName3.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -237,31 +246,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify4 = True And PacketLoss4 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email4.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 4")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName4.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email4.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 4")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName4.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -292,31 +302,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify5 = True And PacketLoss5 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email5.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 5")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName5.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email5.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 5")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName5.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -347,31 +358,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify6 = True And PacketLoss6 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email6.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 6")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName6.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email6.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 6")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName6.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -402,31 +414,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify7 = True And PacketLoss7 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email7.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 7")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName7.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email7.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 7")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName7.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -457,31 +470,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify8 = True And PacketLoss8 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email8.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 8")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName8.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email8.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 8")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName8.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -512,31 +526,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify9 = True And PacketLoss9 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email9.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 9")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName9.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email9.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 9")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName9.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -567,31 +582,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify10 = True And PacketLoss10 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email10.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 10")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName10.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email10.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 10")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName10.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -622,31 +638,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify11 = True And PacketLoss11 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email11.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 11")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName11.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email11.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 11")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName11.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -677,31 +694,32 @@ Partial Public Class Main
                 objLogWriter.Close()
                 If cannotify12 = True And PacketLoss12 > 1 Then
                     Try
-                        Dim SMTPConfig As New IO.StreamReader("SMTP.cfg")
-                        SMTPServer = SMTPConfig.ReadLine
-                        SMTPPort = SMTPConfig.ReadLine
-                        SSL = SMTPConfig.ReadLine
-                        SMTPUsername = SMTPConfig.ReadLine
-                        SMTPPassword = SMTPConfig.ReadLine
-                        SMTPConfig.Close()
+                        Using SMTPConfig As New IO.StreamReader("SMTP.cfg")
+                            SMTPServer = SMTPConfig.ReadLine
+                            SMTPPort = SMTPConfig.ReadLine
+                            SSL = SMTPConfig.ReadLine
+                            SMTPUsername = SMTPConfig.ReadLine
+                            SMTPPassword = SMTPConfig.ReadLine
+                            SMTPConfig.Close()
+                        End Using
                     Catch ex As Exception
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
-                    Dim SMTP As New SmtpClient(SMTPServer)
-                    Dim msg As New System.Net.Mail.MailMessage
-                    SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                    SMTP.EnableSsl = SSL
-                    SMTP.Port = SMTPPort
-                    msg = New System.Net.Mail.MailMessage
-                    msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                     Try
-                        msg.To.Add(Email12.Text)
-                    Catch
-                        MsgBox("Invalid email address used for Monitor 12")
-                    End Try
-                    msg.Subject = "Internet Connection Monitor Notification"
-                    msg.Body = "A connection issue has been detected with " & FriendlyName12.Text
-                    Try
+                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim msg As New System.Net.Mail.MailMessage
+                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        SMTP.EnableSsl = SSL
+                        SMTP.Port = SMTPPort
+                        msg = New System.Net.Mail.MailMessage
+                        msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
+                        Try
+                            msg.To.Add(Email12.Text)
+                        Catch
+                            MsgBox("Invalid email address used for Monitor 12")
+                        End Try
+                        msg.Subject = "Internet Connection Monitor Notification"
+                        msg.Body = "A connection issue has been detected with " & FriendlyName12.Text
                         SMTP.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
@@ -878,5 +896,6 @@ Partial Public Class Main
                 MsgBox("No WWW configuration found!  Please configure web server settings")
             End Try
         End If
+        Pinging = False
     End Sub
 End Class

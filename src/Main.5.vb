@@ -281,9 +281,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click
-        ' Interval.Text is converted to a number here, so text that is not a number throws.
-        ' Anything under 30 seconds is raised to 30.
-        If Interval.Text < 30 Then
+        ' Interval.Text is converted to a number here. Anything under 30 seconds, or text that is
+        ' not a number, becomes 30.
+        If Not IsNumeric(Interval.Text) OrElse Interval.Text < 30 Then
             Interval.Text = 30
         End If
         ' The timer takes milliseconds, so 30 becomes 30000. Values above about 2,147,483 seconds
@@ -336,10 +336,11 @@ Partial Public Class Main
                 Duplicates += 1
                 If Duplicates > 1 Then
                     MsgBox("Another instance of ICM is already running!")
-                    ' Close is requested from inside Load. The loop stops here: a process that
-                    ' ended while the message showed can no longer be asked its name.
+                    ' Close is requested from inside Load. Load stops here, so the running copy's
+                    ' log.txt is not rewritten, and a process that ended while the message showed
+                    ' is not asked its name.
                     Me.Close()
-                    Exit For
+                    Exit Sub
                 End If
             End If
         Next

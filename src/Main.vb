@@ -131,6 +131,7 @@ Partial Public Class Main
     Private ProductActivated As Boolean = False
     Private AllEnabled As Boolean = False
     Private IconIsOn As Boolean = False
+    Private Pinging As Boolean = False
 
     'Test enable/disable
     ' - True  - Enabled

@@ -19,18 +19,19 @@ Public Class SMTP
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim mail As MailMessage
-        Dim client As New SmtpClient(SMTPAddress.Text)
-        mail = New MailMessage
-        client.Credentials = New System.Net.NetworkCredential(Username.Text, Password.Text)
-        client.EnableSsl = SSL.Checked
-        client.Port = Port.Text
-        mail = New MailMessage()
-        ' The login name doubles as the sender address, so it must be in e-mail form.
-        mail.From = New MailAddress(Username.Text)
-        mail.To.Add(TestAddress.Text)
-        mail.Subject = "Test Email"
-        mail.Body = "Congratulations!  You have successfully configured Internet Connection Monitor!"
+        ' A port that is not a number or an address that is not in e-mail form fails like a send.
         Try
+            Dim client As New SmtpClient(SMTPAddress.Text)
+            mail = New MailMessage
+            client.Credentials = New System.Net.NetworkCredential(Username.Text, Password.Text)
+            client.EnableSsl = SSL.Checked
+            client.Port = Port.Text
+            mail = New MailMessage()
+            ' The login name doubles as the sender address, so it must be in e-mail form.
+            mail.From = New MailAddress(Username.Text)
+            mail.To.Add(TestAddress.Text)
+            mail.Subject = "Test Email"
+            mail.Body = "Congratulations!  You have successfully configured Internet Connection Monitor!"
             client.Send(mail)
             MsgBox("Success!")
         Catch ex As Exception
@@ -42,14 +43,15 @@ Public Class SMTP
         Try
             ' The path is relative, so it resolves against the current working directory. If
             ' reading fails partway, fields read before the failure keep their loaded values.
-            Dim reader As New StreamReader("SMTP.cfg")
-            SMTPAddress.Text = reader.ReadLine
-            Port.Text = reader.ReadLine
-            SSL.Checked = CBool(reader.ReadLine)
-            Username.Text = reader.ReadLine
-            Password.Text = reader.ReadLine
-            TestAddress.Text = reader.ReadLine
-            reader.Close()
+            Using reader As New StreamReader("SMTP.cfg")
+                SMTPAddress.Text = reader.ReadLine
+                Port.Text = reader.ReadLine
+                SSL.Checked = CBool(reader.ReadLine)
+                Username.Text = reader.ReadLine
+                Password.Text = reader.ReadLine
+                TestAddress.Text = reader.ReadLine
+                reader.Close()
+            End Using
         Catch ex As Exception
             MsgBox("No SMTP configuration found.  Default settings restored.")
         End Try

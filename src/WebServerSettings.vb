@@ -3,8 +3,7 @@ Imports System.IO
 Public Class WebServerSettings
 
     Private Sub BrowseWWW_Click(sender As Object, e As EventArgs) Handles BrowseWWW.Click
-        FolderBrowser.ShowDialog()
-        WWWFolder.Text = FolderBrowser.SelectedPath
+        If FolderBrowser.ShowDialog() = DialogResult.OK Then WWWFolder.Text = FolderBrowser.SelectedPath
     End Sub
 
     Private Sub SaveWWWSettings_Click(sender As Object, e As EventArgs) Handles SaveWWWSettings.Click

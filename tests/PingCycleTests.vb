@@ -31,14 +31,16 @@ Public Class PingCycleTests
     End Sub
 
     <Fact>
-    Public Sub AnIntervalUnder30BecomesThirtySeconds()
+    Public Sub AnIntervalUnder30OrEmptyBecomesThirtySeconds()
         Dim form = StartMain()
-        form.Interval.Text = "10"
+        For Each entered In {"10", ""}
+            form.Interval.Text = entered
 
-        form.Button4.PerformClick()
+            form.Button4.PerformClick()
 
-        Assert.Equal("30", form.Interval.Text)
-        Assert.Equal(30000, form.PingTimer.Interval)
+            Assert.Equal("30", form.Interval.Text)
+            Assert.Equal(30000, form.PingTimer.Interval)
+        Next
     End Sub
 
     <Fact>
@@ -82,6 +84,21 @@ Public Class PingCycleTests
             Tick(form.PingTimer)
             Assert.Equal(2, mail.Received().Length)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnAlertWithoutUsableSMTPSettingsSaysSo()
+        Dim form = StartWithRow("down.invalid")
+
+        Assert.Equal({"No SMTP configuration found.  Please configure SMTP settings.", "Unable to send notification email.  Please check SMTP Settings"}, Tick(form.PingTimer))
+
+        ' A plain login as the user name, which is also the sender's address.
+        File.WriteAllLines("SMTP.cfg", {"127.0.0.1", MailServer.FreePort().ToString(), "False", "icm", "secret", "test@localhost"})
+        form.FriendlyName2.Text = "Printer"
+        form.IPAddress2.Text = "down.invalid"
+        form.Email2.Text = "ops@localhost"
+        form.Enabled2.Checked = True
+        Assert.Equal({"Unable to send notification email.  Please check SMTP Settings"}, Tick(form.PingTimer))
     End Sub
 
     <Fact>

@@ -35,14 +35,19 @@ Public Class SettingsDialogTests
         Dim messages = Answering(Sub() form.ConfigureEmailSettingsToolStripMenuItem.PerformClick(),
                                  Sub(window)
                                      Dim settings = DirectCast(window, SMTP)
-                                     settings.SMTPAddress.Text = "127.0.0.1"
-                                     settings.Port.Text = MailServer.FreePort().ToString()
-                                     settings.SSL.Checked = False
-                                     settings.Button1.PerformClick()
-                                     settings.Close()
+                                     Try
+                                         settings.SMTPAddress.Text = "127.0.0.1"
+                                         settings.Port.Text = ""
+                                         settings.Button1.PerformClick()
+                                         settings.Port.Text = MailServer.FreePort().ToString()
+                                         settings.SSL.Checked = False
+                                         settings.Button1.PerformClick()
+                                     Finally
+                                         settings.Close()
+                                     End Try
                                  End Sub)
 
-        Assert.Equal({"No SMTP configuration found.  Default settings restored.", "Unable to send test message.  Please check your settings and try again."}, messages)
+        Assert.Equal({"No SMTP configuration found.  Default settings restored.", "Unable to send test message.  Please check your settings and try again.", "Unable to send test message.  Please check your settings and try again."}, messages)
         Assert.False(File.Exists("SMTP.cfg"))
     End Sub
 
