@@ -1,6 +1,8 @@
 Partial Class Main
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form Designer generated code "
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -1090,5 +1092,7 @@ Partial Class Main
         Me.PerformLayout()
 
     End Sub
+
+#End Region
 
 End Class
