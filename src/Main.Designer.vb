@@ -21,7 +21,7 @@ Partial Class Main
         Me.MainMenu = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveConfigFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.RestoreConfigurationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConfigureEmailSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -47,13 +47,13 @@ Partial Class Main
         Me.FriendlyName3 = New System.Windows.Forms.TextBox()
         Me.Status3 = New System.Windows.Forms.Label()
         Me.IPAddress3 = New System.Windows.Forms.TextBox()
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.EnableAll = New System.Windows.Forms.CheckBox()
         Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
         Me.ProgressTimer = New System.Windows.Forms.Timer(Me.components)
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Interval = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.Button4 = New System.Windows.Forms.Button()
+        Me.SetInterval = New System.Windows.Forms.Button()
         Me.Activation = New System.Windows.Forms.Button()
         Me.Email6 = New System.Windows.Forms.TextBox()
         Me.Enabled6 = New System.Windows.Forms.CheckBox()
@@ -196,7 +196,7 @@ Partial Class Main
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaveConfigFileToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaveConfigFileToolStripMenuItem, Me.RestoreConfigurationToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
@@ -207,11 +207,11 @@ Partial Class Main
         Me.SaveConfigFileToolStripMenuItem.Size = New System.Drawing.Size(190, 22)
         Me.SaveConfigFileToolStripMenuItem.Text = "Save Configuration"
         '
-        'ToolStripMenuItem1
+        'RestoreConfigurationToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(190, 22)
-        Me.ToolStripMenuItem1.Text = "Restore Configuration"
+        Me.RestoreConfigurationToolStripMenuItem.Name = "RestoreConfigurationToolStripMenuItem"
+        Me.RestoreConfigurationToolStripMenuItem.Size = New System.Drawing.Size(190, 22)
+        Me.RestoreConfigurationToolStripMenuItem.Text = "Restore Configuration"
         '
         'ExitToolStripMenuItem
         '
@@ -398,15 +398,15 @@ Partial Class Main
         Me.IPAddress3.Size = New System.Drawing.Size(240, 20)
         Me.IPAddress3.TabIndex = 13
         '
-        'CheckBox1
+        'EnableAll
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(771, 82)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(37, 17)
-        Me.CheckBox1.TabIndex = 0
-        Me.CheckBox1.Text = "All"
-        Me.CheckBox1.UseVisualStyleBackColor = True
+        Me.EnableAll.AutoSize = True
+        Me.EnableAll.Location = New System.Drawing.Point(771, 82)
+        Me.EnableAll.Name = "EnableAll"
+        Me.EnableAll.Size = New System.Drawing.Size(37, 17)
+        Me.EnableAll.TabIndex = 0
+        Me.EnableAll.Text = "All"
+        Me.EnableAll.UseVisualStyleBackColor = True
         '
         'ProgressBar1
         '
@@ -448,14 +448,14 @@ Partial Class Main
         Me.Label5.TabIndex = 51
         Me.Label5.Text = "Progress to next ping test:"
         '
-        'Button4
+        'SetInterval
         '
-        Me.Button4.Location = New System.Drawing.Point(192, 31)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(58, 23)
-        Me.Button4.TabIndex = 62
-        Me.Button4.Text = "Set"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.SetInterval.Location = New System.Drawing.Point(192, 31)
+        Me.SetInterval.Name = "SetInterval"
+        Me.SetInterval.Size = New System.Drawing.Size(58, 23)
+        Me.SetInterval.TabIndex = 62
+        Me.SetInterval.Text = "Set"
+        Me.SetInterval.UseVisualStyleBackColor = True
         '
         'Activation
         '
@@ -989,7 +989,7 @@ Partial Class Main
         '
         'Main
         '
-        Me.AcceptButton = Me.Button4
+        Me.AcceptButton = Me.SetInterval
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.InactiveCaption
@@ -1050,12 +1050,12 @@ Partial Class Main
         Me.Controls.Add(Me.Status4)
         Me.Controls.Add(Me.IPAddress4)
         Me.Controls.Add(Me.Activation)
-        Me.Controls.Add(Me.Button4)
+        Me.Controls.Add(Me.SetInterval)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Interval)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.ProgressBar1)
-        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.EnableAll)
         Me.Controls.Add(Me.Email3)
         Me.Controls.Add(Me.Enabled3)
         Me.Controls.Add(Me.Clear3)

@@ -52,7 +52,7 @@ Partial Public Class Main
     ''' Past the end of a short file, ReadLine returns Nothing, which leaves the remaining boxes
     ''' empty instead of failing.
     ''' </summary>
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub RestoreConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RestoreConfigurationToolStripMenuItem.Click
         Try
             Dim Reader As New System.IO.StreamReader("ICM.cfg")
             FriendlyName1.Text = Reader.ReadLine()
@@ -99,7 +99,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear1.Click
+    Private Sub Clear1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear1.Click
         FriendlyName1.Text = ""
         IPAddress1.Text = ""
         Email1.Text = ""
@@ -108,7 +108,7 @@ Partial Public Class Main
         Enabled1.Checked = False
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear2.Click
+    Private Sub Clear2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear2.Click
         FriendlyName2.Text = ""
         IPAddress2.Text = ""
         ' The text is cleared before unchecking. Unchecking then raises Enabled2_CheckedChanged,
@@ -229,7 +229,7 @@ Partial Public Class Main
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear3.Click
+    Private Sub Clear3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Clear3.Click
         FriendlyName3.Text = ""
         IPAddress3.Text = ""
         Email3.Text = ""
@@ -238,8 +238,8 @@ Partial Public Class Main
         Enabled3.Checked = False
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox1.CheckedChanged
-        ' The AllEnabled flag, not CheckBox1.Checked, decides whether this clears or sets every
+    Private Sub EnableAll_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles EnableAll.CheckedChanged
+        ' The AllEnabled flag, not EnableAll.Checked, decides whether this clears or sets every
         ' row.
         If AllEnabled = True Then
             Enabled1.Checked = False
@@ -280,7 +280,7 @@ Partial Public Class Main
         ProgressBar1.Increment(1)
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button4.Click
+    Private Sub SetInterval_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetInterval.Click
         ' Interval.Text is converted to a number here. Anything under 30 seconds, or text that is
         ' not a number, becomes 30.
         If Not IsNumeric(Interval.Text) OrElse Interval.Text < 30 Then

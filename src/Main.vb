@@ -39,7 +39,7 @@ Partial Public Class Main
     Friend WithEvents IconTimer As System.Windows.Forms.Timer
     Friend WithEvents PingTimer As System.Windows.Forms.Timer
     Friend WithEvents Email1 As System.Windows.Forms.TextBox
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RestoreConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Email2 As System.Windows.Forms.TextBox
     Friend WithEvents Enabled2 As System.Windows.Forms.CheckBox
     Friend WithEvents Clear2 As System.Windows.Forms.Button
@@ -52,13 +52,13 @@ Partial Public Class Main
     Friend WithEvents FriendlyName3 As System.Windows.Forms.TextBox
     Friend WithEvents Status3 As System.Windows.Forms.Label
     Friend WithEvents IPAddress3 As System.Windows.Forms.TextBox
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents EnableAll As System.Windows.Forms.CheckBox
     Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
     Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Interval As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents SetInterval As System.Windows.Forms.Button
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewHelpFileRequiresAdobeReaderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VisitSupportPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -31,8 +31,8 @@ Partial Class SMTP
         Me.Port = New System.Windows.Forms.TextBox()
         Me.Username = New System.Windows.Forms.TextBox()
         Me.Password = New System.Windows.Forms.TextBox()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.SendTestEmail = New System.Windows.Forms.Button()
+        Me.SaveSMTPSettings = New System.Windows.Forms.Button()
         Me.TestAddress = New System.Windows.Forms.TextBox()
         Me.SSL = New System.Windows.Forms.CheckBox()
         Me.SuspendLayout()
@@ -105,23 +105,23 @@ Partial Class SMTP
         Me.Password.TabIndex = 5
         Me.Password.Text = "password"
         '
-        'Button1
+        'SendTestEmail
         '
-        Me.Button1.Location = New System.Drawing.Point(171, 162)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(95, 23)
-        Me.Button1.TabIndex = 7
-        Me.Button1.Text = "Send Test Email"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.SendTestEmail.Location = New System.Drawing.Point(171, 162)
+        Me.SendTestEmail.Name = "SendTestEmail"
+        Me.SendTestEmail.Size = New System.Drawing.Size(95, 23)
+        Me.SendTestEmail.TabIndex = 7
+        Me.SendTestEmail.Text = "Send Test Email"
+        Me.SendTestEmail.UseVisualStyleBackColor = True
         '
-        'Button2
+        'SaveSMTPSettings
         '
-        Me.Button2.Location = New System.Drawing.Point(66, 201)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(147, 31)
-        Me.Button2.TabIndex = 8
-        Me.Button2.Text = "Save Settings"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.SaveSMTPSettings.Location = New System.Drawing.Point(66, 201)
+        Me.SaveSMTPSettings.Name = "SaveSMTPSettings"
+        Me.SaveSMTPSettings.Size = New System.Drawing.Size(147, 31)
+        Me.SaveSMTPSettings.TabIndex = 8
+        Me.SaveSMTPSettings.Text = "Save Settings"
+        Me.SaveSMTPSettings.UseVisualStyleBackColor = True
         '
         'TestAddress
         '
@@ -145,14 +145,14 @@ Partial Class SMTP
         '
         'SMTP
         '
-        Me.AcceptButton = Me.Button2
+        Me.AcceptButton = Me.SaveSMTPSettings
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(278, 244)
         Me.Controls.Add(Me.SSL)
         Me.Controls.Add(Me.TestAddress)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.SaveSMTPSettings)
+        Me.Controls.Add(Me.SendTestEmail)
         Me.Controls.Add(Me.Password)
         Me.Controls.Add(Me.Username)
         Me.Controls.Add(Me.Port)
@@ -176,8 +176,8 @@ Partial Class SMTP
     Friend WithEvents Port As System.Windows.Forms.TextBox
     Friend WithEvents Username As System.Windows.Forms.TextBox
     Friend WithEvents Password As System.Windows.Forms.TextBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents SendTestEmail As System.Windows.Forms.Button
+    Friend WithEvents SaveSMTPSettings As System.Windows.Forms.Button
     Friend WithEvents TestAddress As System.Windows.Forms.TextBox
     Friend WithEvents SSL As System.Windows.Forms.CheckBox
 End Class

@@ -3,7 +3,7 @@ Imports System.Net.Mail
 
 Public Class SMTP
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub SaveSMTPSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSMTPSettings.Click
         ' Lines are written in the order SMTP_Load reads them back; SSL.Checked is saved as True
         ' or False, which CBool parses.
         Dim writer As New StreamWriter("SMTP.cfg")
@@ -17,7 +17,7 @@ Public Class SMTP
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub SendTestEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendTestEmail.Click
         Dim mail As MailMessage
         ' A port that is not a number or an address that is not in e-mail form fails like a send.
         Try

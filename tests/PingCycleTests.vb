@@ -22,7 +22,7 @@ Public Class PingCycleTests
         form.ProgressBar1.Value = 5
         form.Interval.Text = "45"
 
-        form.Button4.PerformClick()
+        form.SetInterval.PerformClick()
 
         Assert.Equal(45000, form.PingTimer.Interval)
         Assert.Equal(45, form.ProgressBar1.Maximum)
@@ -36,7 +36,7 @@ Public Class PingCycleTests
         For Each entered In {"10", ""}
             form.Interval.Text = entered
 
-            form.Button4.PerformClick()
+            form.SetInterval.PerformClick()
 
             Assert.Equal("30", form.Interval.Text)
             Assert.Equal(30000, form.PingTimer.Interval)

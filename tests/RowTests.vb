@@ -58,9 +58,9 @@ Public Class RowTests
         Dim form = StartMain()
         Dim boxes = {form.Enabled1, form.Enabled2, form.Enabled3, form.Enabled4, form.Enabled5, form.Enabled6, form.Enabled3, form.Enabled8, form.Enabled9, form.Enabled10, form.Enabled11, form.Enabled12}
 
-        form.CheckBox1.Checked = Not form.CheckBox1.Checked
+        form.EnableAll.Checked = Not form.EnableAll.Checked
         Assert.All(boxes, Sub(box) Assert.True(box.Checked))
-        form.CheckBox1.Checked = Not form.CheckBox1.Checked
+        form.EnableAll.Checked = Not form.EnableAll.Checked
         Assert.All(boxes, Sub(box) Assert.False(box.Checked))
     End Sub
 
@@ -90,7 +90,7 @@ Public Class RowTests
         Assert.Equal({"Router", "127.0.0.1", "ops@localhost", ""}, lines.Take(4))
         Assert.Equal({"Router", "down.invalid", "ops@localhost"}, lines.Skip(33))
         form.Clear1.PerformClick()
-        form.ToolStripMenuItem1.PerformClick()
+        form.RestoreConfigurationToolStripMenuItem.PerformClick()
         Assert.Equal("127.0.0.1", form.IPAddress1.Text)
     End Sub
 
@@ -98,7 +98,7 @@ Public Class RowTests
     Public Sub RestoreWithoutAConfigurationSaysSo()
         Dim form = StartMain()
 
-        Dim messages = Answering(Sub() form.ToolStripMenuItem1.PerformClick())
+        Dim messages = Answering(Sub() form.RestoreConfigurationToolStripMenuItem.PerformClick())
 
         Assert.Equal({"No configuration found.  Please save your settings"}, messages)
     End Sub

@@ -14,8 +14,8 @@ Public Class SettingsDialogTests
                                          Dim settings = DirectCast(window, SMTP)
                                          loaded = settings.SMTPAddress.Text & " " & settings.Port.Text & " " & settings.SSL.Checked
                                          settings.TestAddress.Text = "admin@localhost"
-                                         settings.Button1.PerformClick()
-                                         settings.Button2.PerformClick()
+                                         settings.SendTestEmail.PerformClick()
+                                         settings.SaveSMTPSettings.PerformClick()
                                      End Sub)
 
             Assert.Equal("127.0.0.1 " & mail.Port & " False", loaded)
@@ -38,10 +38,10 @@ Public Class SettingsDialogTests
                                      Try
                                          settings.SMTPAddress.Text = "127.0.0.1"
                                          settings.Port.Text = ""
-                                         settings.Button1.PerformClick()
+                                         settings.SendTestEmail.PerformClick()
                                          settings.Port.Text = MailServer.FreePort().ToString()
                                          settings.SSL.Checked = False
-                                         settings.Button1.PerformClick()
+                                         settings.SendTestEmail.PerformClick()
                                      Finally
                                          settings.Close()
                                      End Try
