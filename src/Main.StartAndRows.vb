@@ -123,28 +123,28 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled2_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled2.CheckedChanged
         If Enabled2.Checked Then
-            ' CanTest2 starts True and stays True only when name, IP and email are all non-empty.
+            ' cantest2 starts True and stays True only when name, IP and email are all non-empty.
             ' Each empty box is marked red, so all missing fields show at once.
-            CanTest2 = True
+            cantest2 = True
             If FriendlyName2.Text = "" Then
                 FriendlyName2.BackColor = Color.Red
-                CanTest2 = False
+                cantest2 = False
             Else
                 FriendlyName2.BackColor = Color.White
             End If
             If IPAddress2.Text = "" Then
                 IPAddress2.BackColor = Color.Red
-                CanTest2 = False
+                cantest2 = False
             Else
                 IPAddress2.BackColor = Color.White
             End If
             If Email2.Text = "" Then
                 Email2.BackColor = Color.Red
-                CanTest2 = False
+                cantest2 = False
             Else
                 Email2.BackColor = Color.White
             End If
-            If CanTest2 Then
+            If cantest2 Then
                 Dim Result2 As Boolean
                 Try
                     ' Ping is synchronous and blocks the UI thread until it gets a reply or times
@@ -173,7 +173,7 @@ Partial Public Class Main
             Email2.BackColor = Color.White
             Status2.Text = "NA"
             Status2.ForeColor = Color.Black
-            CanTest2 = False
+            cantest2 = False
         End If
     End Sub
 
@@ -182,26 +182,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled3_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled3.CheckedChanged
         If Enabled3.Checked Then
-            CanTest3 = True
+            cantest3 = True
             If FriendlyName3.Text = "" Then
                 FriendlyName3.BackColor = Color.Red
-                CanTest3 = False
+                cantest3 = False
             Else
                 FriendlyName3.BackColor = Color.White
             End If
             If IPAddress3.Text = "" Then
                 IPAddress3.BackColor = Color.Red
-                CanTest3 = False
+                cantest3 = False
             Else
                 IPAddress3.BackColor = Color.White
             End If
             If Email3.Text = "" Then
                 Email3.BackColor = Color.Red
-                CanTest3 = False
+                cantest3 = False
             Else
                 Email3.BackColor = Color.White
             End If
-            If CanTest3 Then
+            If cantest3 Then
                 Dim Result3 As Boolean
                 Try
                     Result3 = My.Computer.Network.Ping(IPAddress3.Text)
@@ -224,7 +224,7 @@ Partial Public Class Main
             Email3.BackColor = Color.White
             Status3.Text = "NA"
             Status3.ForeColor = Color.Black
-            CanTest3 = False
+            cantest3 = False
         End If
 
     End Sub
@@ -543,26 +543,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled4_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled4.CheckedChanged
         If Enabled4.Checked Then
-            CanTest4 = True
+            cantest4 = True
             If FriendlyName4.Text = "" Then
                 FriendlyName4.BackColor = Color.Red
-                CanTest4 = False
+                cantest4 = False
             Else
                 FriendlyName4.BackColor = Color.White
             End If
             If IPAddress4.Text = "" Then
                 IPAddress4.BackColor = Color.Red
-                CanTest4 = False
+                cantest4 = False
             Else
                 IPAddress4.BackColor = Color.White
             End If
             If Email4.Text = "" Then
                 Email4.BackColor = Color.Red
-                CanTest4 = False
+                cantest4 = False
             Else
                 Email4.BackColor = Color.White
             End If
-            If CanTest4 Then
+            If cantest4 Then
                 Dim Result4 As Boolean
                 Try
                     Result4 = My.Computer.Network.Ping(IPAddress4.Text)
@@ -585,7 +585,7 @@ Partial Public Class Main
             Email4.BackColor = Color.White
             Status4.Text = "NA"
             Status4.ForeColor = Color.Black
-            CanTest4 = False
+            cantest4 = False
         End If
     End Sub
 
@@ -594,26 +594,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled5_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled5.CheckedChanged
         If Enabled5.Checked Then
-            CanTest5 = True
+            cantest5 = True
             If FriendlyName5.Text = "" Then
                 FriendlyName5.BackColor = Color.Red
-                CanTest5 = False
+                cantest5 = False
             Else
                 FriendlyName5.BackColor = Color.White
             End If
             If IPAddress5.Text = "" Then
                 IPAddress5.BackColor = Color.Red
-                CanTest5 = False
+                cantest5 = False
             Else
                 IPAddress5.BackColor = Color.White
             End If
             If Email5.Text = "" Then
                 Email5.BackColor = Color.Red
-                CanTest5 = False
+                cantest5 = False
             Else
                 Email5.BackColor = Color.White
             End If
-            If CanTest5 Then
+            If cantest5 Then
                 Dim Result5 As Boolean
                 Try
                     Result5 = My.Computer.Network.Ping(IPAddress5.Text)
@@ -636,7 +636,7 @@ Partial Public Class Main
             Email5.BackColor = Color.White
             Status5.Text = "NA"
             Status5.ForeColor = Color.Black
-            CanTest5 = False
+            cantest5 = False
         End If
     End Sub
 
@@ -645,26 +645,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled6_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled6.CheckedChanged
         If Enabled6.Checked Then
-            CanTest6 = True
+            cantest6 = True
             If FriendlyName6.Text = "" Then
                 FriendlyName6.BackColor = Color.Red
-                CanTest6 = False
+                cantest6 = False
             Else
                 FriendlyName6.BackColor = Color.White
             End If
             If IPAddress6.Text = "" Then
                 IPAddress6.BackColor = Color.Red
-                CanTest6 = False
+                cantest6 = False
             Else
                 IPAddress6.BackColor = Color.White
             End If
             If Email6.Text = "" Then
                 Email6.BackColor = Color.Red
-                CanTest6 = False
+                cantest6 = False
             Else
                 Email6.BackColor = Color.White
             End If
-            If CanTest6 Then
+            If cantest6 Then
                 Dim Result6 As Boolean
                 Try
                     Result6 = My.Computer.Network.Ping(IPAddress6.Text)
@@ -687,7 +687,7 @@ Partial Public Class Main
             Email6.BackColor = Color.White
             Status6.Text = "NA"
             Status6.ForeColor = Color.Black
-            CanTest6 = False
+            cantest6 = False
         End If
     End Sub
 
@@ -696,26 +696,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled7_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled7.CheckedChanged
         If Enabled7.Checked Then
-            CanTest7 = True
+            cantest7 = True
             If FriendlyName7.Text = "" Then
                 FriendlyName7.BackColor = Color.Red
-                CanTest7 = False
+                cantest7 = False
             Else
                 FriendlyName7.BackColor = Color.White
             End If
             If IPAddress7.Text = "" Then
                 IPAddress7.BackColor = Color.Red
-                CanTest7 = False
+                cantest7 = False
             Else
                 IPAddress7.BackColor = Color.White
             End If
             If Email7.Text = "" Then
                 Email7.BackColor = Color.Red
-                CanTest7 = False
+                cantest7 = False
             Else
                 Email7.BackColor = Color.White
             End If
-            If CanTest7 Then
+            If cantest7 Then
                 Dim Result7 As Boolean
                 Try
                     Result7 = My.Computer.Network.Ping(IPAddress7.Text)
@@ -738,7 +738,7 @@ Partial Public Class Main
             Email7.BackColor = Color.White
             Status7.Text = "NA"
             Status7.ForeColor = Color.Black
-            CanTest7 = False
+            cantest7 = False
         End If
     End Sub
 
@@ -747,26 +747,26 @@ Partial Public Class Main
     ''' </summary>
     Private Sub Enabled8_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Enabled8.CheckedChanged
         If Enabled8.Checked Then
-            CanTest8 = True
+            cantest8 = True
             If FriendlyName8.Text = "" Then
                 FriendlyName8.BackColor = Color.Red
-                CanTest8 = False
+                cantest8 = False
             Else
                 FriendlyName8.BackColor = Color.White
             End If
             If IPAddress8.Text = "" Then
                 IPAddress8.BackColor = Color.Red
-                CanTest8 = False
+                cantest8 = False
             Else
                 IPAddress8.BackColor = Color.White
             End If
             If Email8.Text = "" Then
                 Email8.BackColor = Color.Red
-                CanTest8 = False
+                cantest8 = False
             Else
                 Email8.BackColor = Color.White
             End If
-            If CanTest8 Then
+            If cantest8 Then
                 Dim Result8 As Boolean
                 Try
                     Result8 = My.Computer.Network.Ping(IPAddress8.Text)
@@ -789,7 +789,7 @@ Partial Public Class Main
             Email8.BackColor = Color.White
             Status8.Text = "NA"
             Status8.ForeColor = Color.Black
-            CanTest8 = False
+            cantest8 = False
         End If
     End Sub
 
