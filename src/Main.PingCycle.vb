@@ -80,13 +80,13 @@ Partial Public Class Main
                     ' mail that these settings cannot build, like one that cannot be sent, ends in
                     ' the message box below.
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
                         ' The port line is converted implicitly from String to Integer. For example,
                         ' "587" becomes 587.
-                        SMTP.Port = SMTPPort
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         ' The SMTP user name doubles as the sender address, so it must be a full
                         ' e-mail address.
@@ -102,7 +102,7 @@ Partial Public Class Main
                         msg.Body = "A connection issue has been detected with " & FriendlyName1.Text
                         ' A failed build or send only shows a message box. Nothing is retried on
                         ' later ticks while this outage lasts.
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -146,11 +146,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -160,7 +160,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName2.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -202,11 +202,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -216,7 +216,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName3.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -258,11 +258,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -272,7 +272,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName4.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -314,11 +314,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -328,7 +328,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName5.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -370,11 +370,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -384,7 +384,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName6.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -426,11 +426,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -440,7 +440,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName7.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -482,11 +482,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -496,7 +496,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName8.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -538,11 +538,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -552,7 +552,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName9.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -594,11 +594,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -608,7 +608,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName10.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -650,11 +650,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -664,7 +664,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName11.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try
@@ -706,11 +706,11 @@ Partial Public Class Main
                         MsgBox("No SMTP configuration found.  Please configure SMTP settings.")
                     End Try
                     Try
-                        Dim SMTP As New SmtpClient(SMTPServer)
+                        Dim Client As New SmtpClient(SMTPServer)
                         Dim msg As New System.Net.Mail.MailMessage
-                        SMTP.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
-                        SMTP.EnableSsl = SSL
-                        SMTP.Port = SMTPPort
+                        Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
+                        Client.EnableSsl = SSL
+                        Client.Port = SMTPPort
                         msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
@@ -720,7 +720,7 @@ Partial Public Class Main
                         End Try
                         msg.Subject = "Internet Connection Monitor Notification"
                         msg.Body = "A connection issue has been detected with " & FriendlyName12.Text
-                        SMTP.Send(msg)
+                        Client.Send(msg)
                     Catch ex As Exception
                         MsgBox("Unable to send notification email.  Please check SMTP Settings")
                     End Try

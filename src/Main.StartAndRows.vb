@@ -327,12 +327,11 @@ Partial Public Class Main
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim Duplicates As Integer = 0
-        Dim p As New Process
-        For Each ed As Process In Process.GetProcesses
+        For Each RunningProcess As Process In Process.GetProcesses
 
             ' This instance is in the process list itself, so one match is normal and only a
             ' second match means another copy is running.
-            If ed.ProcessName = "Internet Connection Monitor" Then
+            If RunningProcess.ProcessName = "Internet Connection Monitor" Then
                 Duplicates += 1
                 If Duplicates > 1 Then
                     MsgBox("Another instance of ICM is already running!")

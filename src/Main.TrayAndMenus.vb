@@ -2,10 +2,10 @@ Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
     Private Sub ConfigureEmailSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigureEmailSettingsToolStripMenuItem.Click
-        Dim DummyForm As New SMTP
+        Dim EmailSettings As New SMTP
         ' Modal: the main form waits until the settings dialog closes.
-        DummyForm.ShowDialog()
-        DummyForm.Dispose()
+        EmailSettings.ShowDialog()
+        EmailSettings.Dispose()
 
     End Sub
 
