@@ -87,7 +87,6 @@ Partial Public Class Main
                         ' The port line is converted implicitly from String to Integer. For example,
                         ' "587" becomes 587.
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         ' The SMTP user name doubles as the sender address, so it must be a full
                         ' e-mail address.
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
@@ -151,7 +150,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email2.Text)
@@ -207,7 +205,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email3.Text)
@@ -263,7 +260,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email4.Text)
@@ -319,7 +315,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email5.Text)
@@ -375,7 +370,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email6.Text)
@@ -431,7 +425,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email7.Text)
@@ -487,7 +480,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email8.Text)
@@ -543,7 +535,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email9.Text)
@@ -599,7 +590,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email10.Text)
@@ -655,7 +645,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email11.Text)
@@ -711,7 +700,6 @@ Partial Public Class Main
                         Client.Credentials = New NetworkCredential(SMTPUsername, SMTPPassword)
                         Client.EnableSsl = SSL
                         Client.Port = SMTPPort
-                        msg = New System.Net.Mail.MailMessage
                         msg.From = New System.Net.Mail.MailAddress(SMTPUsername)
                         Try
                             msg.To.Add(Email12.Text)

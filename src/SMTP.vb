@@ -26,7 +26,6 @@ Public Class SMTP
             client.Credentials = New System.Net.NetworkCredential(Username.Text, Password.Text)
             client.EnableSsl = SSL.Checked
             client.Port = Port.Text
-            mail = New MailMessage()
             ' The login name doubles as the sender address, so it must be in e-mail form.
             mail.From = New MailAddress(Username.Text)
             mail.To.Add(TestAddress.Text)
