@@ -5,11 +5,6 @@ Imports System.Threading
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    ' Declare variables used in the Enabled events
-
-    ' Declare varibles used to track current packetloss 
-
-
     ''' <summary>
     ''' Runs each time entry 9 is ticked or unticked. Ticking checks the three fields, then pings
     ''' the address once; unticking resets the display. The handlers for entries 10, 11 and 12
