@@ -56,7 +56,7 @@ Public Class RowTests
     <Fact>
     Public Sub AllTicksEveryRowThenUnticksEveryRow()
         Dim form = StartMain()
-        Dim boxes = {form.Enabled1, form.Enabled2, form.Enabled3, form.Enabled4, form.Enabled5, form.Enabled6, form.Enabled3, form.Enabled8, form.Enabled9, form.Enabled10, form.Enabled11, form.Enabled12}
+        Dim boxes = {form.Enabled1, form.Enabled2, form.Enabled3, form.Enabled4, form.Enabled5, form.Enabled6, form.Enabled7, form.Enabled8, form.Enabled9, form.Enabled10, form.Enabled11, form.Enabled12}
 
         form.EnableAll.Checked = Not form.EnableAll.Checked
         Assert.All(boxes, Sub(box) Assert.True(box.Checked))
